@@ -1,7 +1,6 @@
 Imports System.Configuration
 Imports System.Net.Configuration
 Imports System.Net.Mail
-Imports Mono.Data.Sqlite
 
 Namespace Passwordstate
 
@@ -9,13 +8,7 @@ Namespace Passwordstate
 
         Public Shared Sub UpdateScramblePadPin(ByVal Pin As String, ByVal UserID As String)
 
-            Using Connection As New SqliteConnection(ConfigurationManager.ConnectionStrings("Database").ConnectionString),
-                  Command As New SqliteCommand("UPDATE Users SET ScramblePadPin = @Pin WHERE UserID = @UserID", Connection)
-                Command.Parameters.AddWithValue("@Pin", Pin)
-                Command.Parameters.AddWithValue("@UserID", UserID)
-                Connection.Open()
-                Command.ExecuteNonQuery()
-            End Using
+            Database.Execute("UPDATE Users SET ScramblePadPin = @p0 WHERE UserID = @p1", Pin, UserID)
 
         End Sub
 
@@ -24,7 +17,7 @@ Namespace Passwordstate
         Public Shared Function ValidateScramblePadPin(ByVal Pin As String, ByVal CountFailure As Boolean) As Boolean
 
             Dim Session As SessionState.HttpSessionState = HttpContext.Current.Session
-            Dim StoredPin As String = ReadUserField("ScramblePadPin", Session("UserID"))
+            Dim StoredPin As String = If(TryCast(Database.Execute("SELECT ScramblePadPin FROM Users WHERE UserID = @p0", Session("UserID")), String), "")
             Dim Valid As Boolean = StoredPin <> "" AndAlso Pin = StoredPin
 
             If Not Valid AndAlso CountFailure Then _
@@ -40,7 +33,7 @@ Namespace Passwordstate
             Dim Description As String = "Failed '" & AuthType & "' login attempt for UserID '" & UserID & "' from the IP Address '" & Common.GetIPAddress() & "'."
             Audit.AddAuditing("Login Attempt Failed", Description, 0, 0)
 
-            Dim EmailAddress As String = ReadUserField("EmailAddress", UserID)
+            Dim EmailAddress As String = If(TryCast(Database.Execute("SELECT EmailAddress FROM Users WHERE UserID = @p0", UserID), String), "")
             If EmailAddress = "" Then Return
 
             ' Mono's SmtpClient reads the sender from web.config but not the delivery, which is set here from the same settings.
@@ -55,18 +48,6 @@ Namespace Passwordstate
             End Using
 
         End Sub
-
-        ' Field is one of this class's own column names, never a caller's value.
-        Private Shared Function ReadUserField(ByVal Field As String, ByVal UserID As String) As String
-
-            Using Connection As New SqliteConnection(ConfigurationManager.ConnectionStrings("Database").ConnectionString),
-                  Command As New SqliteCommand("SELECT " & Field & " FROM Users WHERE UserID = @UserID", Connection)
-                Command.Parameters.AddWithValue("@UserID", UserID)
-                Connection.Open()
-                Return If(TryCast(Command.ExecuteScalar(), String), "")
-            End Using
-
-        End Function
 
     End Class
 
