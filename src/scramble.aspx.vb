@@ -4,9 +4,16 @@ Public Partial Class logins_forms_scramble
     Inherits System.Web.UI.Page
     Implements System.Web.SessionState.IRequiresSessionState
 
-    Public Shared Counter As Integer = 0
+    Public Property Counter As Integer
+        Get
+            Return CInt(ViewState("Counter"))
+        End Get
+        Set(ByVal value As Integer)
+            ViewState("Counter") = value
+        End Set
+    End Property
     Public Shared NewPinNo As String = ""
-    Public Shared UsedLetters As String = ""
+    Public UsedLetters As String = ""
 
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
 

@@ -1,8 +1,7 @@
 Imports System.Text.RegularExpressions
 Imports Xunit
 
-' Each job of the page, through the site as the start command serves it. The tests run one at a time, as the page
-' keeps its countdown and letters in shared fields.
+' Each job of the page, through the site as the start command serves it.
 Public Class ScramblePadTests
     Implements IClassFixture(Of SiteFixture)
 
@@ -29,6 +28,19 @@ Public Class ScramblePadTests
         Dim WithPin As Browser = SignedIn(Site.AddUser("2468", Nothing))
         Assert.Matches("^[A-Z]{10}$", WithPin.Letters())
         Assert.DoesNotContain("id=""GeneratePinNoButton""", WithPin.Html)
+
+        ' Many visitors open their pads at the same time, and each pad still has ten different letters.
+        Dim Visitors As Browser() = Enumerable.Range(1, 20).Select(Function(Visitor) SignedIn(Site.AddUser("2468", Nothing))).ToArray()
+        Dim Pads As New Concurrent.ConcurrentBag(Of String)
+        Net.ServicePointManager.DefaultConnectionLimit = Visitors.Length
+        Parallel.ForEach(Visitors, New ParallelOptions With {.MaxDegreeOfParallelism = Visitors.Length},
+                         Sub(Visitor)
+                             For Load As Integer = 1 To 200
+                                 Visitor.Open(Browser.Pad)
+                                 Pads.Add(Visitor.Letters())
+                             Next
+                         End Sub)
+        Assert.All(Pads, Sub(Letters) Assert.Equal(10, Letters.Distinct().Count()))
 
     End Sub
 
@@ -57,6 +69,11 @@ Public Class ScramblePadTests
 
         Visitor.PostBack("Timer1")
         Assert.Equal("Your new Pin number is : " & Pin & " (hiding in 29 seconds)", Visitor.StatusText())
+
+        ' Another user's new pin starts that user's own countdown, not this one's again.
+        SignedIn(Site.AddUser(Nothing, Nothing)).PostBack("GeneratePinNoButton")
+        Visitor.PostBack("Timer1")
+        Assert.Equal("Your new Pin number is : " & Pin & " (hiding in 28 seconds)", Visitor.StatusText())
 
     End Sub
 

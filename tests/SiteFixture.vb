@@ -34,11 +34,14 @@ Public Class SiteFixture
             If Line.StartsWith("Serving ") Then Exit Do
         Loop
 
-        ' nginx answers at once; the Mono server takes a moment more.
+        ' nginx and the Mono server take a moment to answer.
         Dim Visitor As New Browser(Me)
         For Attempt As Integer = 1 To 120
-            Visitor.Open("/")
-            If Visitor.Status = 200 Then Return
+            Try
+                Visitor.Open("/")
+                If Visitor.Status = 200 Then Return
+            Catch Refused As WebException
+            End Try
             Threading.Thread.Sleep(500)
         Next
         Throw New InvalidOperationException("The site did not answer.")
