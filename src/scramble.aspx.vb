@@ -116,24 +116,23 @@ Public Partial Class logins_forms_scramble
 
     Public Function GenerateUniqueLetter() As String
 
-        Dim RandomNo As String = ""
-        Dim FoundUniqueRandomNo As Boolean = False
-        Dim Counter As Integer = 1
+        Dim RandomLetter As String = ""
+        Dim FoundUniqueLetter As Boolean = False
 
-        While (Not FoundUniqueRandomNo)
+        While (Not FoundUniqueLetter)
 
-            RandomNo = RandomPassword.Generate(True, False, 1, 1, False, True, False, False, False, False, "", False, "", 0, 0, "P", "D", 0, "", False, "")
+            RandomLetter = RandomPassword.Generate(True, False, 1, 1, False, True, False, False, False, False, "", False, "", 0, 0, "P", "D", 0, "", False, "")
 
-            If (UsedLetters.Contains(RandomNo)) Then
-                FoundUniqueRandomNo = False
+            If (UsedLetters.Contains(RandomLetter)) Then
+                FoundUniqueLetter = False
             Else
-                FoundUniqueRandomNo = True
-                UsedLetters = UsedLetters + RandomNo
+                FoundUniqueLetter = True
+                UsedLetters = UsedLetters + RandomLetter
             End If
 
         End While
 
-        Return (RandomNo)
+        Return RandomLetter
 
     End Function
 
@@ -213,7 +212,7 @@ Public Partial Class logins_forms_scramble
         Dim LoginPin As String = PinNo.Text
 
         Dim I As Integer = 0
-        Dim Found As Integer = 0
+        Dim Digit As Integer = 0
         Dim Letter(9) As String
         Dim TempLetter As String = ""
 
@@ -232,10 +231,10 @@ Public Partial Class logins_forms_scramble
 
             TempLetter = Microsoft.VisualBasic.Mid(UCase(LoginPin), I + 1, 1)
 
-            For Found = 0 To 9
+            For Digit = 0 To 9
 
-                If TempLetter = Letter(Found) Then _
-                    TempPin = TempPin & Found.ToString()
+                If TempLetter = Letter(Digit) Then _
+                    TempPin = TempPin & Digit.ToString()
 
             Next
 
