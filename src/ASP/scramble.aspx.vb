@@ -226,9 +226,8 @@ Namespace ASP
             Dim ctrl As New Telerik.Web.UI.RadCodeBlock()
             RadCodeBlock1 = ctrl
             ctrl.ID = "RadCodeBlock1"
-            Dim script As LiteralControl = __BuildControl__control8()
             Dim parser As IParserAccessor = ctrl
-            parser.AddParsedSubObject(script)
+            parser.AddParsedSubObject(__BuildControl__control8())
             Me.__PageInspector_SetTraceData(New Object() {ctrl, Nothing, 1998, 335, False})
             Return ctrl
         End Function
@@ -238,9 +237,8 @@ Namespace ASP
             Dim ctrl As New HtmlHead("head")
             Head1 = ctrl
             ctrl.ID = "Head1"
-            Dim iconLink As HtmlLink = __BuildControl__control3()
             Dim parser As IParserAccessor = ctrl
-            parser.AddParsedSubObject(iconLink)
+            parser.AddParsedSubObject(__BuildControl__control3())
             parser.AddParsedSubObject(__BuildControl__control4())
             parser.AddParsedSubObject(__BuildControl__control5())
             parser.AddParsedSubObject(__BuildControl__control6())
@@ -1095,9 +1093,8 @@ Namespace ASP
             ' Clicking it posts back without running page validation.
             ctrl.CausesValidation = False
             ctrl.ToolTip = "Generate an initial ScramblePad Pin number for your account."
-            Dim caption As LiteralControl = __BuildControl__control57()
             Dim parser As IParserAccessor = ctrl
-            parser.AddParsedSubObject(caption)
+            parser.AddParsedSubObject(__BuildControl__control57())
             Me.__PageInspector_SetTraceData(New Object() {ctrl, Nothing, 11237, 216, False})
             Return ctrl
         End Function
@@ -1173,9 +1170,8 @@ Namespace ASP
             ' control59 and control60 close. Each box div is opened in one literal and closed in
             ' the next. Inserting, removing or reordering a call here breaks the nesting of the
             ' rendered page.
-            Dim leading As LiteralControl = __BuildControl__control10()
             Dim parser As IParserAccessor = ctrl
-            parser.AddParsedSubObject(leading)
+            parser.AddParsedSubObject(__BuildControl__control10())
             ' RadScriptManager comes first in the form, ahead of both timers and the
             ' RadAjaxManager, all of which need a script manager already on the page.
             parser.AddParsedSubObject(__BuildControlRadScriptManager1())
@@ -1259,9 +1255,8 @@ Namespace ASP
             ' InitializeCulture runs before any control is built, so culture-dependent values
             ' created while building the tree use whatever culture it sets for the request.
             InitializeCulture()
-            Dim header As LiteralControl = __BuildControl__control2()
             Dim parser As IParserAccessor = __ctrl
-            parser.AddParsedSubObject(header)
+            parser.AddParsedSubObject(__BuildControl__control2())
             parser.AddParsedSubObject(__BuildControlHead1())
             parser.AddParsedSubObject(__BuildControl__control9())
             parser.AddParsedSubObject(__BuildControlform1())
