@@ -36,7 +36,11 @@ Public Class ScramblePadTests
         Parallel.ForEach(Visitors, New ParallelOptions With {.MaxDegreeOfParallelism = Visitors.Length},
                          Sub(Visitor)
                              For Load As Integer = 1 To 200
-                                 Visitor.Open(Browser.Pad)
+                                 ' Under this load the Mono FastCGI host now and then closes a response right after
+                                 ' its headers (nginx logs "upstream prematurely closed"); such a cut page is loaded again.
+                                 Do
+                                     Visitor.Open(Browser.Pad)
+                                 Loop Until Visitor.Html.Contains("</html>")
                                  Pads.Add(Visitor.Letters())
                              Next
                          End Sub)
